@@ -9,6 +9,9 @@ Public Class webs
     ''' another row loads or the list is saved.
     ''' </summary>
     Public HIGH_WEBS As Integer
+    Private Sub webs_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        app_start()
+    End Sub
     Private Sub webs_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If IsDirty = False Then Return
         If lvWebs.Items.Count > 0 Then
