@@ -13,7 +13,7 @@ Module wman
     Private WEBC As New System.Net.WebClient
     Private LLFILE As String = Application.StartupPath & "\sites.txt"
 
-    Private Declare Auto Function PlaySound Lib "winmm.dll" (ByRef lpszSoundName As String, ByVal hModule As Integer, ByVal dwFlags As Integer) As Integer
+    Private Declare Auto Function PlaySound Lib "winmm.dll" (ByVal lpszSoundName As String, ByVal hModule As Integer, ByVal dwFlags As Integer) As Integer
     Private Const SND_FILENAME As Integer = &H20000
 
     Public Const CONST_PIPE = "|"c
