@@ -190,9 +190,9 @@ Module wman
     End Sub
 
     Public Function webspage_hastext(ByVal xAddresss As String, ByVal xNotStr As String)
-        ' Bytes are decoded as ASCII, so any non-ASCII character in the page becomes '?'. Search
-        ' text containing such characters therefore never matches.
-        LLHTML = Encoding.ASCII.GetString(WEBC.DownloadData(xAddresss))
+        ' Bytes are decoded as UTF-8, so a search text with non-ASCII characters matches a UTF-8
+        ' page that holds it.
+        LLHTML = Encoding.UTF8.GetString(WEBC.DownloadData(xAddresss))
         ' The match is case-sensitive. An empty search text is always found, so that page is never
         ' flagged.
         If LLHTML.IndexOf(xNotStr) > -1 Then
