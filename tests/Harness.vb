@@ -3,6 +3,7 @@
 
 Module Harness
 
+    ' The program keeps sites.txt beside the running exe: in the test host, beside testhost's exe.
     Public ReadOnly SitesFile As String = Path.Combine(Application.StartupPath, "sites.txt")
 
     ' Writes sites.txt (or removes it, for Nothing), then opens a new default form instance; its
@@ -20,5 +21,21 @@ Module Harness
         GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
             .Invoke(form.tspMain, {New ToolStripItemClickedEventArgs(button)})
     End Sub
+
+    ' Starts a server from Debian's python3 and waits until it listens on 127.0.0.1 at the port.
+    Function Serve(ByVal port As Integer, ByVal arguments As String) As Process
+        Dim server = Process.Start(New ProcessStartInfo("/usr/bin/python3", arguments) With {.UseShellExecute = False})
+        For tries = 1 To 100
+            Try
+                Using New Net.Sockets.TcpClient("127.0.0.1", port)
+                End Using
+                Return server
+            Catch ex As Net.Sockets.SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+        server.Kill()
+        Throw New TimeoutException(arguments)
+    End Function
 
 End Module
