@@ -75,7 +75,8 @@ Module wman
         LCFILE = LCFILE.Replace(CONST_LF, "")
         ' Line feeds are stripped first so that no entry keeps a stray line-feed character after
         ' the split.
-        LLLINES = LCFILE.Split(CONST_CRLF)
+        ' Empty lines (a final line break, a blank line) are dropped, as they hold no site.
+        LLLINES = LCFILE.Split(CONST_CRLF.ToCharArray(), StringSplitOptions.RemoveEmptyEntries)
         webs.HIGH_WEBS = -1
 
     End Sub
@@ -183,16 +184,21 @@ Module wman
     End Sub
 
     Public Sub email_send(ByVal xFrom As String, ByVal xTo As String, ByVal xSubject As String, ByVal xBody As String)
-        Dim xSEND As New MailMessage
-        Dim xSMTP As New SmtpClient(webs.txSMTP.Text)
-        xSEND = New MailMessage(xFrom, xTo, xSubject, xBody)
-        xSMTP.Send(xSEND)
+        Using xSMTP As New SmtpClient(webs.txSMTP.Text), xSEND As New MailMessage(xFrom, xTo, xSubject, xBody)
+            xSMTP.Send(xSEND)
+        End Using
     End Sub
 
     Public Function webspage_hastext(ByVal xAddresss As String, ByVal xNotStr As String)
         ' Bytes are decoded as UTF-8, so a search text with non-ASCII characters matches a UTF-8
         ' page that holds it.
-        LLHTML = Encoding.UTF8.GetString(WEBC.DownloadData(xAddresss))
+        Try
+            LLHTML = Encoding.UTF8.GetString(WEBC.DownloadData(xAddresss))
+        Catch ex As Exception
+            ' A page that cannot be read (no address, unreachable, timed out, HTTP error) lacks its
+            ' text too, so it is flagged and the pass goes on to the next site.
+            Return False
+        End Try
         ' The match is case-sensitive. An empty search text is always found, so that page is never
         ' flagged.
         If LLHTML.IndexOf(xNotStr) > -1 Then

@@ -40,6 +40,15 @@ Public Class CheckTests
     End Sub
 
     <Fact>
+    Sub Check_FlagsAPageThatCannotBeReadAndGoesOn()
+        Dim form = Start(Header & "Version 1.0|" & Site & "missing.html" & vbCrLf & "Version 2.0|" & Site & "changed.html")
+        Click(form, form.tsRefresh)
+        Assert.Equal(SiteChange2Email.IMAGE_01_ALERT, form.lvWebs.Items(0).ImageIndex)
+        Assert.Equal(SiteChange2Email.IMAGE_01_ALERT, form.lvWebs.Items(1).ImageIndex)
+        Assert.Equal(2, Mails().Length)
+    End Sub
+
+    <Fact>
     Sub Check_FindsNonAsciiTextInAUtf8Page()
         Dim form = Start(Header & "Größe 2.0|" & Site & "utf8.html")
         Click(form, form.tsRefresh)

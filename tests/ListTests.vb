@@ -10,6 +10,10 @@ Public Class ListTests
         Assert.Equal(2, form.lvWebs.Items.Count)
         Assert.Equal("http://two.example/", form.lvWebs.Items(1).SubItems(1).Text)
         Assert.Equal("Größe", form.lvWebs.Items(1).SubItems(2).Text)
+
+        form = Start(TwoSites.Replace(vbCrLf & "Größe", vbCrLf & vbCrLf & "Größe") & vbCrLf)
+        Assert.Equal(2, form.lvWebs.Items.Count)
+        Assert.Equal("http://two.example/", form.lvWebs.Items(1).SubItems(1).Text)
     End Sub
 
     <Fact>
