@@ -37,7 +37,6 @@ Module wman
     Public Sub app_start()
 
         If Command().IndexOf("/q") > -1 Then
-            Dim LB As Boolean = True
             webs.WindowState = FormWindowState.Minimized
             System.Windows.Forms.Application.DoEvents()
         End If
@@ -162,7 +161,6 @@ Module wman
         For LI = 0 To webs.lvWebs.Items.Count - 1
             webs.lvWebs.Items(LI).ImageIndex = IMAGE_02_DOWNLOADING
             Application.DoEvents()
-            Dim xRES() As String = LLLINES(LI).Split(CONST_PIPE)
             Dim xAddress As String = webs.lvWebs.Items(LI).SubItems(WEBS_01_WEBSITE).Text
             Dim xNotStr As String = webs.lvWebs.Items(LI).SubItems(WEBS_02_SEARCHTEXT).Text
             If Not webspage_hastext(xAddress, xNotStr) Then
