@@ -107,8 +107,8 @@ Public Class webs
         txSearch.Text = lvWebs.Items(xIndex).SubItems(WEBS_02_SEARCHTEXT).Text
         'Coming from a mouse-up on the list view?
         Select Case Me.Tag
-            ' Only a tag of "1" focuses txSite. Any other value focuses txSearch.
-            Case 1.ToString
+            ' Only the website column's tag focuses txSite. Any other value focuses txSearch.
+            Case WEBS_01_WEBSITE.ToString
                 focus_1()
             Case Else
                 focus_2()

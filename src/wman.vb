@@ -112,9 +112,9 @@ Module wman
             ' Site lines are stored as "searchtext|url". Index 1 (the URL) goes to column 1 and
             ' index 0 to column 2, matching WEBS_01_WEBSITE and WEBS_02_SEARCHTEXT.
             LIASUBSUBX(0) = New ListViewItem.ListViewSubItem(LIARROWS(LI - 1), LAWEBS(1))
-            LIASUBSUBX(0).Name = (1).ToString
+            LIASUBSUBX(0).Name = WEBS_01_WEBSITE.ToString
             LIASUBSUBX(1) = New ListViewItem.ListViewSubItem(LIARROWS(LI - 1), LAWEBS(0))
-            LIASUBSUBX(1).Name = (2).ToString
+            LIASUBSUBX(1).Name = WEBS_02_SEARCHTEXT.ToString
 
             LIARROWS(LI - 1).SubItems.AddRange(LIASUBSUBX)
 
