@@ -187,11 +187,11 @@ Module wman
         End Using
     End Sub
 
-    Public Function webspage_hastext(ByVal xAddresss As String, ByVal xNotStr As String)
+    Public Function webspage_hastext(ByVal xAddress As String, ByVal xNotStr As String)
         ' Bytes are decoded as UTF-8, so a search text with non-ASCII characters matches a UTF-8
         ' page that holds it.
         Try
-            LLHTML = Encoding.UTF8.GetString(WEBC.DownloadData(xAddresss))
+            LLHTML = Encoding.UTF8.GetString(WEBC.DownloadData(xAddress))
         Catch ex As Exception
             ' A page that cannot be read (no address, unreachable, timed out, HTTP error) lacks its
             ' text too, so it is flagged and the pass goes on to the next site.
